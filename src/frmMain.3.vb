@@ -5,10 +5,136 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Log Files"
+    ' Each LOG console log line begins with the "yyyymmdd hhmmss" stamp.
+    Private Function LConsoleStamp() As String
+        Return DateStamp(Today.ToString) & " " & TimeStamp(Now.TimeOfDay.ToString)
+    End Function
+    Private Function LConsoleProgramStartup() As String
+        Return LConsoleStamp() & " " & sProgramName & " " & sProgramVersion & " started."
+    End Function
+    Private Function LConsoleOnTick() As String
+        Return LConsoleStamp() & " Tick: " & iTick
+    End Function
+    Private Function LConsoleOnCommand(ByVal sCommand As String) As String
+        Return LConsoleStamp() & " Command: " & sCommand
+    End Function
+    Private Function LConsoleOnResponse(ByVal sData As String) As String
+        Return LConsoleStamp() & " Response: " & sData
+    End Function
 #End Region
 
 #Region "RCON"
+    Private Sub cmdSendCommand_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmdSendCommand.Click
+        SendRCONCommand(txtCommand.Text, False)
+        RCONConsoleSrollToEnd()
+    End Sub
 
+    Private Sub tpRCONConsole_Enter(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles tpRCONConsole.Enter
+        RCONConsoleSrollToEnd()
+    End Sub
+
+    ' "<slot> = <raw name>", the text that KickPlayer, SayToPlayer and the Team handlers read.
+    Private Function PlayerItemText(ByVal dvRow As System.Windows.Forms.DataGridViewRow) As String
+        Return dvRow.Cells(dvStatusSlot.Index).Value & " = " & dvRow.Cells(dvStatusNameRaw.Index).Value
+    End Function
+
+    Private Sub msStatusCommands_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles msStatusCommands.Click
+        msStatusKickPlayer.DropDownItems.Clear()
+        msStatusSayToPlayer.DropDownItems.Clear()
+        msStatusForceToPlay.DropDownItems.Clear()
+        msStatusForceToBlue.DropDownItems.Clear()
+        msStatusForceToRed.DropDownItems.Clear()
+        msStatusForceToSpec.DropDownItems.Clear()
+        For Each dvRow As System.Windows.Forms.DataGridViewRow In dvStatus.Rows
+            msStatusKickPlayer.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntKickPlayer)
+            msStatusSayToPlayer.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntSayToPlayer)
+            msStatusForceToPlay.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamPlay)
+            msStatusForceToBlue.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamBlue)
+            msStatusForceToRed.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamRed)
+            msStatusForceToSpec.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamSpec)
+        Next
+    End Sub
+
+    ' The Status grid's current row as a menu item, for the handlers that read a sender's text.
+    Private Function CurrentPlayerItem() As System.Windows.Forms.ToolStripMenuItem
+        Return New System.Windows.Forms.ToolStripMenuItem(PlayerItemText(dvStatus.CurrentRow))
+    End Function
+
+    Private Sub cmsStatus_Opening(ByVal sender As System.Object,
+    ByVal e As System.ComponentModel.CancelEventArgs) Handles cmsStatus.Opening
+        ' A cancelled menu raises no Closed, so polling is stopped only when the menu opens.
+        If dvStatus.Rows.Count = 0 Then
+            e.Cancel = True
+        Else
+            AutoTimer.Stop()
+        End If
+    End Sub
+
+    Private Sub cmsStatus_Closed(ByVal sender As System.Object,
+    ByVal e As System.Windows.Forms.ToolStripDropDownClosedEventArgs) Handles cmsStatus.Closed
+        AutoTimer.Start()
+    End Sub
+
+    Private Sub cmsStatusDumpuser_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusDumpuser.Click
+        SendRCONCommand("dumpuser " & dvStatus.CurrentRow.Cells(dvStatusSlot.Index).Value, True)
+    End Sub
+
+    Private Sub cmsStatusForceToPlay_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusForceToPlay.Click
+        TeamPlay(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsStatusForceToBlue_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusForceToBlue.Click
+        TeamBlue(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsStatusForceToRed_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusForceToRed.Click
+        TeamRed(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsStatusForceToSpec_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusForceToSpec.Click
+        TeamSpec(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsStatusWarningLevel_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusWarningLevel1.Click, cmsStatusWarningLevel2.Click,
+    cmsStatusWarningLevel3.Click, cmsStatusWarningLevel4.Click
+        SendRCONCommand("svsay " & dvStatus.CurrentRow.Cells(dvStatusNameRaw.Index).Value & "^7, " &
+        "this is your warning for a " & sender.Text & ". Please follow the server rules.", True)
+    End Sub
+
+    Private Sub SayToPlayerToolStripMenuItem_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles SayToPlayerToolStripMenuItem.Click
+        SayToPlayer(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsStatusKickPlayer_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusKickPlayer.Click
+        KickPlayer(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsStatusBanIP_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusBanIP.Click
+        SendRCONCommand("addip " & dvStatus.CurrentRow.Cells(dvStatusAddress.Index).Value, True)
+    End Sub
+
+    Private Sub cmsStatusBanIPAndKick_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsStatusBanIPAndKick.Click
+        SendRCONCommand("addip " & dvStatus.CurrentRow.Cells(dvStatusAddress.Index).Value, True)
+        KickPlayer(CurrentPlayerItem(), e)
+    End Sub
+
+    Private Sub cmsUnBanIPAddress_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmsUnBanIPAddress.Click
+        SendRCONCommand("removeip " & dvStatus.CurrentRow.Cells(dvStatusAddress.Index).Value, True)
+    End Sub
 #End Region
 
 #Region "Auto Timer"
@@ -89,6 +215,14 @@ Partial Public Class frmMain
             OutputLConsoleLogFile(UDPSocketMessage(iUDPErrorCode), _
             ParseServerResponseData(sUDPResponse, bFilterLConsoleData))
             bAutoGetStatusFailed = True
+        End If
+    End Sub
+    Private Sub IsAHeartServer()
+        ' The warning is given once; bPlayerIsAHeart is set first, so a tick during the box does
+        ' not give it again.
+        If bIsFM3Av2 = True And bPlayerIsAHeart = False Then
+            bPlayerIsAHeart = True
+            OutputToMessageBox("This server is a PHRG (Heart) / FM3A server.", sMsgTitle)
         End If
     End Sub
 #End Region

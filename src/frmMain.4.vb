@@ -521,11 +521,11 @@ Partial Public Class frmMain
 
     Private Sub dvServerListSort()
 
-        If rbGetStatusCvar.Checked Then
+        If rbServerListIPAddress.Checked Then
             dvServerList.Sort(dvServerListIPAddress, System.ComponentModel.ListSortDirection.Ascending)
         End If
 
-        If rbGetStatusValue.Checked Then
+        If rbServerListNickName.Checked Then
             dvServerList.Sort(dvServerListNickName, System.ComponentModel.ListSortDirection.Ascending)
         End If
 
@@ -676,6 +676,85 @@ Partial Public Class frmMain
     Private Sub mnuQuitServer_Click(ByVal sender As System.Object,
     ByVal e As System.EventArgs) Handles mnuQuitServer.Click
         SendRCONCommand("quit", True)
+    End Sub
+
+    Private Sub frmMain_Load(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles MyBase.Load
+        If DirectoryExists("logs") = False Then DirectoryCreate("logs")
+        OpenLConsoleLogFile()
+        UDPSocketReady()
+    End Sub
+
+    Private Sub msFileExit_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles msFileExit.Click
+        CloseLConsoleLogFile()
+        CloseRConsoleLogFile()
+        Me.Close()
+    End Sub
+
+    Private Sub cmdLoadServerList_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmdLoadServerList.Click
+        Load_ServerList()
+        dvServerListSort()
+    End Sub
+
+    Private Sub cmdSaveServerList_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmdSaveServerList.Click
+        Save_ServerList()
+    End Sub
+
+    Private Sub cmdSetServer_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmdSetServer.Click
+        If CheckListFailed() Then
+            OutputToMessageBox("The server list is empty. Load or add a server first.", sMsgTitle)
+        ElseIf SetServer() = False Then
+            OutputToMessageBox("The selected server could not be read.", sMsgTitle)
+        ElseIf ValidateAddress(sCurrentAddress, iCurrentPort) = False Then
+            OutputToMessageBox("The server address or port is not valid.", sMsgTitle)
+        Else
+            bDoNotUsePassword = PasswordIsNull()
+            Clear_DataGridViews()
+            Clear_ServerInfo()
+            AutoTimer.Start()
+        End If
+    End Sub
+
+    Private Sub cmdStopMonitoring_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles cmdStopMonitoring.Click
+        AutoTimer.Stop()
+        AllBotsTimer.Stop()
+        Clear_DataGridViews()
+        Clear_ServerInfo()
+    End Sub
+
+    Private Sub AutoTimer_Tick(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles AutoTimer.Tick
+        bPauseAutoTimer = chkPauseUpdate.Checked
+        bFilterServerInfoArea = chkFilterDisplayData.Checked Or chkFilterAllGridData.Checked
+        bFilterGetStatusGridData = chkFilterGetStatusData.Checked Or chkFilterAllGridData.Checked
+        bFilterStatusGridData = chkFilterStatusData.Checked Or chkFilterAllGridData.Checked
+        bFilterRConsoleData = chkFilterRConsoleData.Checked Or chkFilterAllGridData.Checked
+        bFilterLConsoleData = chkFilterLConsoleData.Checked Or chkFilterAllGridData.Checked
+        bPauseGetStatusGridUpdate = chkPauseGetStatusGrid.Checked
+        bPauseStatusGridUpdate = chkPauseStatusGrid.Checked
+        bAutoKickPHRG = chkAutoKickPHRG.Checked
+        CheckRCONConsoleLogFile()
+        CheckLogConsoleLogFile()
+        If iRConsoleLogFile = 0 Then
+            CloseRConsoleLogFile()
+        Else
+            OpenRConsoleLogFile()
+        End If
+        If bPauseAutoTimer = False Then AutoLoop()
+        ' sPing is -1 after no reply, which gives the long interval.
+        AutoTimer.Interval = AdjustPing(Val(sPing))
+    End Sub
+
+    Private Sub AllBotsTimer_Tick(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) Handles AllBotsTimer.Tick
+        AllBotsTimer.Stop()
+        SendRCONCommand("bot_minplayers " & min_botplayers, True)
+        SendRCONCommand("kick allbots", True)
     End Sub
 
 End Class
