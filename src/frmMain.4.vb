@@ -337,9 +337,9 @@ Partial Public Class frmMain
         End If
 
         ' Each entry is address:port\nickname\password\flag\ and ends with a pipe. The line breaks
-        ' written by Save_ServerList are removed so only the pipe separates entries. No field may
-        ' contain a backslash or a pipe.
-        sServerListContents = sServerListContents.Replace(vbCrLf, "")
+        ' written by Save_ServerList (CRLF, or LF under Mono) are removed so only the pipe separates
+        ' entries. No field may contain a backslash or a pipe.
+        sServerListContents = sServerListContents.Replace(vbCrLf, "").Replace(vbLf, "")
 
         Dim sServerListSplit1() As String = sServerListContents.Split("|")
 

@@ -120,7 +120,7 @@ Module GameServer
         Dim player As Player = If(sArgs.Length > 1, FindSlot(sArgs(1)), Nothing)
         Select Case sArgs(0).ToLower()
             Case "status"
-                Dim sb As New StringBuilder("map: " & Cvars("mapname") & vbLf)
+                Dim sb As New StringBuilder("map: " & If(Cvars.ContainsKey("mapname"), Cvars("mapname"), "") & vbLf)
                 sb.Append("num score ping name            lastmsg address               qport rate" & vbLf)
                 sb.Append("--- ----- ---- --------------- ------- --------------------- ----- -----" & vbLf)
                 For Each p As Player In Players

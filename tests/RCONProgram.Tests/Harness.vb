@@ -66,9 +66,16 @@ Public Class Harness
 
     ' Loads the server list and starts monitoring its first entry, then polls once.
     Public Sub StartMonitoring()
+        Form.tcMain.SelectedTab = Form.tpServerList
         Form.cmdLoadServerList.PerformClick()
         Form.cmdSetServer.PerformClick()
         Poll()
+    End Sub
+
+    Public Sub SendCommand(ByVal sCommand As String)
+        Form.tcMain.SelectedTab = Form.tpRCONConsole
+        Form.txtCommand.Text = sCommand
+        Form.cmdSendCommand.PerformClick()
     End Sub
 
     ' One AutoTimer tick, raised as the timer raises it.
