@@ -37,7 +37,7 @@ Partial Public Class frmMain
 
     ' "<slot> = <raw name>", the text that KickPlayer, SayToPlayer and the Team handlers read.
     Private Function PlayerItemText(ByVal dvRow As System.Windows.Forms.DataGridViewRow) As String
-        Return dvRow.Cells(dvStatusSlot.Index).Value & " = " & dvRow.Cells(dvStatusNameRaw.Index).Value
+        Return Trim(dvRow.Cells(dvStatusSlot.Index).Value) & " = " & dvRow.Cells(dvStatusNameRaw.Index).Value
     End Function
 
     Private Sub msStatusCommands_Click(ByVal sender As System.Object,
@@ -80,7 +80,7 @@ Partial Public Class frmMain
 
     Private Sub cmsStatusDumpuser_Click(ByVal sender As System.Object,
     ByVal e As System.EventArgs) Handles cmsStatusDumpuser.Click
-        SendRCONCommand("dumpuser " & dvStatus.CurrentRow.Cells(dvStatusSlot.Index).Value, True)
+        SendRCONCommand("dumpuser " & Trim(dvStatus.CurrentRow.Cells(dvStatusSlot.Index).Value), True)
     End Sub
 
     Private Sub cmsStatusForceToPlay_Click(ByVal sender As System.Object,

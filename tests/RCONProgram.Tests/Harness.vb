@@ -9,7 +9,7 @@ Public Class Harness
     Public ReadOnly Port As Integer
     Public ReadOnly Output As New List(Of String)
     Public ReadOnly Form As frmMain
-    Private Server As Process
+    Public Server As Process
     Private ReadOnly OldDir As String = Environment.CurrentDirectory
 
     ' sState is the stand-in's state file text ("example" for the shipped example, Nothing for
@@ -99,6 +99,7 @@ Public Class Harness
                                    Next
                                    Dim ok As Button = Nothing
                                    For Each c As Control In box.Controls
+                                       sShown &= " | " & c.Text
                                        If TypeOf c Is TextBox Then c.Text = sReply
                                        If TypeOf c Is Button AndAlso CType(c, Button).DialogResult = DialogResult.OK Then ok = CType(c, Button)
                                    Next
