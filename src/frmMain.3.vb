@@ -49,12 +49,13 @@ Partial Public Class frmMain
         msStatusForceToRed.DropDownItems.Clear()
         msStatusForceToSpec.DropDownItems.Clear()
         For Each dvRow As System.Windows.Forms.DataGridViewRow In dvStatus.Rows
-            msStatusKickPlayer.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntKickPlayer)
-            msStatusSayToPlayer.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntSayToPlayer)
-            msStatusForceToPlay.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamPlay)
-            msStatusForceToBlue.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamBlue)
-            msStatusForceToRed.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamRed)
-            msStatusForceToSpec.DropDownItems.Add(PlayerItemText(dvRow), Nothing, evntTeamSpec)
+            Dim sItemText As String = PlayerItemText(dvRow)
+            msStatusKickPlayer.DropDownItems.Add(sItemText, Nothing, evntKickPlayer)
+            msStatusSayToPlayer.DropDownItems.Add(sItemText, Nothing, evntSayToPlayer)
+            msStatusForceToPlay.DropDownItems.Add(sItemText, Nothing, evntTeamPlay)
+            msStatusForceToBlue.DropDownItems.Add(sItemText, Nothing, evntTeamBlue)
+            msStatusForceToRed.DropDownItems.Add(sItemText, Nothing, evntTeamRed)
+            msStatusForceToSpec.DropDownItems.Add(sItemText, Nothing, evntTeamSpec)
         Next
     End Sub
 
