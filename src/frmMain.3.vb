@@ -230,8 +230,7 @@ Partial Public Class frmMain
 
 #Region "Displayed Data"
     Private Sub OutputLConsole(ByVal sValue As String)
-        ' Each call reassigns the whole Text, so the cost grows with everything already shown.
-        txtLogConsole.Text = txtLogConsole.Text & sValue & vbCrLf
+        txtLogConsole.AppendText(sValue & vbCrLf)
     End Sub
 #End Region
 
@@ -311,7 +310,7 @@ Partial Public Class frmMain
         AutoTimer.Start()
     End Sub
     Private Sub OutputRConsole(ByVal sValue As String)
-        txtRCONConsole.Text = txtRCONConsole.Text & sValue & vbCrLf
+        txtRCONConsole.AppendText(sValue & vbCrLf)
     End Sub
     Private Sub RCONConsoleSrollToEnd()
         ' The caret is moved to the end of the text first, so that ScrollToCaret shows the latest
