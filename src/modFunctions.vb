@@ -211,8 +211,8 @@ Module modFunctions
 			strTemp = Split(sValue, ".")
 
 			For j As Integer = 0 To 3
-				If CDbl(strTemp(j)) < 0 Or CDbl(strTemp(j)) > 255 Then
-					Return False 'Invalid IP, octet out of bounds
+				If strTemp(j) = "" OrElse CDbl(strTemp(j)) < 0 OrElse CDbl(strTemp(j)) > 255 Then
+					Return False 'Invalid IP, octet empty or out of bounds
 				End If
 			Next
 		End If

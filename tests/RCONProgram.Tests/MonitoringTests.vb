@@ -171,9 +171,11 @@ Public Class MonitoringTests
             File.WriteAllText("ServerList.dat", "127.0.0.1\No Port\pw\Y\|")
             h.Form.cmdLoadServerList.PerformClick()
             Assert.Contains("could not be read", h.Answer(Sub() h.Form.cmdSetServer.PerformClick()))
-            File.WriteAllText("ServerList.dat", "300.0.0.1:29071\Bad\pw\Y\|")
-            h.Form.cmdLoadServerList.PerformClick()
-            Assert.Contains("not valid", h.Answer(Sub() h.Form.cmdSetServer.PerformClick()))
+            For Each sAddress As String In {"300.0.0.1", "127..0.1"}
+                File.WriteAllText("ServerList.dat", sAddress & ":29071\Bad\pw\Y\|")
+                h.Form.cmdLoadServerList.PerformClick()
+                Assert.Contains("not valid", h.Answer(Sub() h.Form.cmdSetServer.PerformClick()))
+            Next
             Assert.False(h.Form.AutoTimer.Enabled)
         End Using
     End Sub
