@@ -80,10 +80,10 @@ Partial Public Class frmMain
     Dim sRConsoleLogFileName As String = "logs\RConsole.log"
     Dim sLConsoleLogFileName As String = "logs\LConsole.log"
 
-    Private jsLConsole As New clsLorbeTia
-    Private jsRConsole As New clsLorbeTia
+    Private jsLConsole As New clsTextFile
+    Private jsRConsole As New clsTextFile
 
-    Private jsServerList As New clsLorbeTia
+    Private jsServerList As New clsTextFile
     '==================================================================================================
 
     Dim sCurrentNickName As String = ""

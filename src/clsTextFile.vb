@@ -1,7 +1,7 @@
 Option Strict On
 Imports System.IO
 
-Public Class clsLorbeTia
+Public Class clsTextFile
     Dim sr As StreamReader
     Dim sw As StreamWriter
     ''' <summary>
