@@ -23,7 +23,7 @@ Public Class clsTextFile
     Public Function jrReadFromFile() As String
         ' Reads from the current position to the end, so a second call on the same stream returns
         ' an empty string.
-        Return sr.ReadToEnd().ToString
+        Return sr.ReadToEnd()
     End Function
 
     'This function closes the file that has been read.

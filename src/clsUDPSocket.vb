@@ -43,10 +43,9 @@ Public Class clsUDPSocket
     ' 2 = Send Error
     ' 3 = Receive Error
     ' 4 = Bad password
-    Public ReadOnly Property ErrorCode() As String
+    Public ReadOnly Property ErrorCode() As Integer
         Get
-            ' Callers get the code as digit text, for example "4", not as a number.
-            Return CStr(_ErrorCode)
+            Return _ErrorCode
         End Get
     End Property
     ' sAddress = IP of server

@@ -164,11 +164,9 @@ Partial Public Class frmMain
     End Sub
     Private Sub AutoGetStatus()
         Dim sGetStatus As String
-        Dim sCumData As String
         ' "getstatus" is sent with the password flag False. A timeout or other error here calls
         ' ProcessTimeOut; a success clears iTOCount.
-        sGetStatus = ("getstatus")
-        sCumData = ""
+        sGetStatus = "getstatus"
         ' The row of "=" is as long as the header text. A command of n characters gets n + 3
         ' characters after the time for ":> ".
         OutputLConsole(vbCrLf & TimeOfDay & ":> " & sGetStatus & vbCrLf & New String("=", Len(TimeOfDay & ":> " & sGetStatus)))
@@ -192,10 +190,8 @@ Partial Public Class frmMain
     End Sub
     Private Sub AutoStatus()
         Dim sStatus As String
-        Dim sCumData As String
         ' Unlike getstatus, "status" is sent with the password flag True.
-        sStatus = ("status")
-        sCumData = ""
+        sStatus = "status"
         OutputLConsole(vbCrLf & TimeOfDay & ":> " & sStatus & vbCrLf & New String("=", Len(TimeOfDay & ":> " & sStatus)))
         If iLConsoleLogFile >= 1 Then jsLConsole.jwWriteToFile(LConsoleOnCommand(sStatus))
         SendReceive(sCurrentAddress, iCurrentPort, sCurrentPassword, "status", True)

@@ -331,8 +331,8 @@ Partial Public Class frmMain
         If Not FileExists(sServerList) Then
             sServerListContents = "127.0.0.1:29071\My Server Name\My Password\Y\|"
         Else
-            Dim reader As New System.IO.StreamReader((sServerList))
-            sServerListContents = reader.ReadToEnd().ToString()
+            Dim reader As New System.IO.StreamReader(sServerList)
+            sServerListContents = reader.ReadToEnd()
             reader.Close()
         End If
 
@@ -364,7 +364,7 @@ Partial Public Class frmMain
         ' after the file is closed.
         dvServerList.AllowUserToAddRows = False
 
-        Dim writer As New System.IO.StreamWriter((sServerList))
+        Dim writer As New System.IO.StreamWriter(sServerList)
 
         Dim i As Integer
         Dim sServerListSave(4) As String
@@ -403,7 +403,7 @@ Partial Public Class frmMain
         iTOCount += 1
         txtPing.Text = "No Response. (" & CStr(iTOCount) & ")"
         ' -1 marks that no reply was received.
-        sPing = CStr(-1)
+        sPing = "-1"
 
     End Sub
 
@@ -581,7 +581,6 @@ Partial Public Class frmMain
         ' The sender's text is "slot = name". The part before "=" is the slot number sent to the
         ' server.
         Dim sTempSplit() As String
-        ReDim sTempSplit(0)
         sTempSplit = Split(sender.text().ToString, "=")
         sTempSplit(0) = Trim(sTempSplit(0))
         SendRCONCommand("clientkick " & sTempSplit(0), True)
@@ -591,7 +590,6 @@ Partial Public Class frmMain
     Private Sub SayToPlayer(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim sTempSplit() As String
-        ReDim sTempSplit(1)
         ' The part after "=" is the player name, which is used both in the prompt and at the start
         ' of the message.
         sTempSplit = Split(sender.text().ToString, "=")
@@ -604,7 +602,6 @@ Partial Public Class frmMain
     Private Sub TeamPlay(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim sTempSplit() As String
-        ReDim sTempSplit(0)
         sTempSplit = Split(sender.text().ToString, "=")
         sTempSplit(0) = Trim(sTempSplit(0))
         SendRCONCommand("forceteam " & sTempSplit(0), True)
@@ -614,7 +611,6 @@ Partial Public Class frmMain
     Private Sub TeamBlue(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim sTempSplit() As String
-        ReDim sTempSplit(0)
         sTempSplit = Split(sender.text().ToString, "=")
         sTempSplit(0) = Trim(sTempSplit(0))
         SendRCONCommand("forceteam " & sTempSplit(0) & " blue", True)
@@ -624,7 +620,6 @@ Partial Public Class frmMain
     Private Sub TeamRed(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim sTempSplit() As String
-        ReDim sTempSplit(0)
         sTempSplit = Split(sender.text().ToString, "=")
         sTempSplit(0) = Trim(sTempSplit(0))
         SendRCONCommand("forceteam " & sTempSplit(0) & " red", True)
@@ -634,7 +629,6 @@ Partial Public Class frmMain
     Private Sub TeamSpec(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim sTempSplit() As String
-        ReDim sTempSplit(0)
         sTempSplit = Split(sender.text().ToString, "=")
         sTempSplit(0) = Trim(sTempSplit(0))
         SendRCONCommand("forceteam " & sTempSplit(0) & " spectator", True)
