@@ -11,7 +11,7 @@ Partial Public Class frmMain
 
             ' Removing the header with its leading backslash makes the first split item a cvar
             ' name, so even indexes below are names and odd indexes are values.
-            sResponse = Replace(sResponse, "ÿÿÿÿstatusResponse" & Chr(10) & "\", "")
+            sResponse = Replace(sResponse, "ÿÿÿÿstatusResponse" & vbLf & "\", "")
 
             ' Drops the final character so the split does not yield an empty last line that would
             ' be counted as a player.
@@ -19,7 +19,7 @@ Partial Public Class frmMain
 
             Dim sSplit() As String
             Dim sSplitFirstPass() As String
-            sSplitFirstPass = sResponse.Split(Chr(10))
+            sSplitFirstPass = sResponse.Split(vbLf)
 
             Dim i As Integer
 
@@ -209,7 +209,7 @@ Partial Public Class frmMain
 
             ' Only the header is removed here. The header rows of the table are skipped by the
             ' checks below on the first three characters.
-            Dim sSplit() As String = Replace(sResponse, "ÿÿÿÿprint" & Chr(10), "").Split(Chr(10))
+            Dim sSplit() As String = Replace(sResponse, "ÿÿÿÿprint" & vbLf, "").Split(vbLf)
 
             Dim i As Integer
             For i = 0 To sSplit.Length() - 1

@@ -130,7 +130,7 @@ Module modFunctions
 
 			'Hotfixes for version 1.4
 			sValue = Replace(sValue, "\n", "")
-			sValue = Replace(sValue, Chr(34), "")
+			sValue = Replace(sValue, ControlChars.Quote, "")
 			sValue = Replace(sValue, "@@@", "")
 
 			'Hotfixes for version 1.51a
